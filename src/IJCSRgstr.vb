@@ -1,0 +1,3 @@
+Public Interface IJCSRgstr
+    Function Register(ByVal RgstrMsg As String) As String
+End Interface
