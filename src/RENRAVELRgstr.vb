@@ -49,6 +49,9 @@ Public Class RENRAVELRgstr
                 MsgBox("Protocol Exception on Activation: " & ex.ToString)
                 MyB2B.Close()
             End If
+        Catch ex As WebException When InStr(ex.Message, "407", CompareMethod.Text)
+            MyB2B.Close()
+            Rslt = AuthViaPrxy(RgstrMsg)
         Catch ex As Exception
             MsgBox("Exception on Activation: " & ex.ToString)
             MyB2B.Close()
@@ -104,7 +107,7 @@ Public Class RENRAVELRgstr
                     MyB2B.Close()
                     Rtng = False
                 Catch ex As Exception
-                    MsgBox("Proxy Error: " & ex.InnerException.InnerException.Message)
+                    MsgBox("Proxy Error: " & ex.GetBaseException().Message)
                 End Try
 
             Else
