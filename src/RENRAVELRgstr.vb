@@ -102,6 +102,9 @@ Public Class RENRAVELRgstr
                 System.Net.WebRequest.DefaultWebProxy = wp
 
                 Dim MyB2B As New CysaNex.CollabAddin.jcsnwsvc.JCSOAddinServiceSoapClient(MyBndng, MyEndPntAdrs)
+                'Mono's WCF hands the reply on to this thread's context, which this blocking call holds: call without it
+                Dim UiCtx As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+                Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
                 Try
                     Rslt = MyB2B.JCSOAddinReg(RgstrMsg)
                     MyB2B.Close()
@@ -109,6 +112,7 @@ Public Class RENRAVELRgstr
                 Catch ex As Exception
                     MsgBox("Proxy Error: " & ex.GetBaseException().Message)
                 End Try
+                Threading.SynchronizationContext.SetSynchronizationContext(UiCtx)
 
             Else
                 Rtng = False
