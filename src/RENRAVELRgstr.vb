@@ -72,7 +72,7 @@ Public Class RENRAVELRgstr
         Dim Dmn As String
         Dim Usrnm As String
         Dim Pw As String
-        Dim dom As String
+        Dim prxyAdrs As String
         Dim prt As Integer
 
         Dim wp As WebProxy
@@ -82,7 +82,7 @@ Public Class RENRAVELRgstr
             MyfrmLgIn.ShowDialog()
 
             If MyfrmLgIn.bOK Then
-                dom = MyfrmLgIn.txtAddress.Text
+                prxyAdrs = MyfrmLgIn.txtAddress.Text
                 Dmn = MyfrmLgIn.txtDmn.Text
                 prt = MyfrmLgIn.txtPrt.Text
                 Usrnm = MyfrmLgIn.UsernameTextBox.Text
@@ -93,7 +93,7 @@ Public Class RENRAVELRgstr
                 'Create the Proxy Web Proxy, set the Credentials 
                 'the  Proxy will use and the Port to Connect on
 
-                wp = New WebProxy(dom, prt)
+                wp = New WebProxy(prxyAdrs, prt)
                 wp.Credentials = Mycredentials
 
 
