@@ -16,7 +16,7 @@ Module AddinService
             Dim Ctx As HttpListenerContext = Lstnr.GetContext()
             Dim Rsp As HttpListenerResponse = Ctx.Response
             If Crdntls IsNot Nothing AndAlso Ctx.Request.Headers("Proxy-Authorization") <> Crdntls Then
-                Rsp.StatusCode = 407
+                Rsp.StatusCode = HttpStatusCode.ProxyAuthenticationRequired
                 Rsp.AddHeader("Proxy-Authenticate", "Basic realm=""AddinService""")
                 Rsp.Close()
                 Continue Do
